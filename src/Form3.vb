@@ -6,7 +6,7 @@ Public Class Form3
 #Region "Quit"
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         HideMe()
-        Form1.Show()
+        Formtest.Show()
         Application.DoEvents()
         ' The menu is hidden only when an instrument was found. Otherwise it stays on screen
         ' beside the measurement form.

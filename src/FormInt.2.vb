@@ -26,7 +26,7 @@ Partial Public Class FormInt
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         TextBox1.Text = ScanUSB(1, 8)
     End Sub
-    Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs)
+    Private Sub SerialPort1_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
         ' Here we are reading the incoming data from the COM port
         On Error GoTo CLSERR
         ' The 200 ms wait lets the whole reply arrive before ReadExisting, so one read holds every
@@ -257,7 +257,7 @@ CLSSERR:
 
     End Sub
 
-    Private Sub ButtonBlank_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonBlank_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBlank.Click
         On Error GoTo BC1000
         ' The form is disabled because the wait loops block the UI thread and no user input should
         ' be accepted during them.
@@ -341,7 +341,7 @@ BC1000: MsgBox("Connection Error: check USB cable and try again", 0, "Q3000")
         Me.Enabled = 1
     End Sub
 
-    Private Sub ButtonExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExit.Click
         Dim Result As DialogResult
         Result = MessageBox.Show("Continue to exit?", "Q3000", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         Select Case Result

@@ -5,9 +5,9 @@ Public Class FormPW
             Form2.Show()
             ' DoEvents lets Form2 paint before the diagnostic window loads.
             Application.DoEvents()
-            FormDiagnostic.Show()
-            FormDiagnostic.Size = New Size(735, 248)
-            FormDiagnostic.Panel1.Visible = False
+            Formtest.Show()
+            Formtest.Size = New Size(735, 248)
+            Formtest.Panel1.Visible = False
             Me.Close()
             Form2.Close()
             ' Must come after Me.Close, which raises FormClosed and calls Form3.ShowMe; hiding
@@ -25,8 +25,8 @@ Public Class FormPW
         ElseIf TextBoxPW.Text = "qnnn" Then
             Form2.Show()
             Application.DoEvents()
-            FormDiagnostic.Show()
-            FormDiagnostic.Size = New Size(428, 535)
+            Formtest.Show()
+            Formtest.Size = New Size(428, 535)
             Me.Close()
             Form2.Close()
             Form3.Hide()

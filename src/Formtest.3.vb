@@ -164,7 +164,7 @@ L1:
 
 
     End Sub
-    Private Sub CheckBoxHelp_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxHelp_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxHelp.CheckedChanged
         If CheckBoxHelp.Checked = False Then
             ToolTip1.Active = False
         Else
@@ -199,7 +199,7 @@ L1:
 
     End Sub
 
-    Private Sub CheckBoxCali_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxCali_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxCali.CheckedChanged
 
         If CheckBoxCali.Checked = True Then
 
@@ -466,7 +466,7 @@ L0:
 
     End Sub
 
-    Private Sub Button3_Click_2(sender As Object, e As EventArgs) Handles Button3.Click
+    Private Sub Button3_Click_2(sender As Object, e As EventArgs) Handles Button3.Click, ButtonBlank.Click
 
 
         '  initial blank raw data

@@ -14,7 +14,7 @@ Partial Public Class Formtest
     ''' Runs TBRun measurements in a row. Each run sends two commands, waits for each reply,
     ''' computes absorbance, shows it and records the sample.
     ''' </summary>
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click, ButtonMeasure.Click
         'Q3000 measurement
         On Error GoTo L1
         Dim c As String
