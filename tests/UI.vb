@@ -212,9 +212,18 @@ Friend Class Child
     End Sub
 
     ''' <summary>Clicks into the box to the right of a label and types.</summary>
-    Public Sub TypeBeside(ByVal label As String, ByVal text As String)
+    Private Sub TypeBeside(ByVal label As String, ByVal text As String)
         ClickAt(label, 1.3, 0.5)
         Type(text)
+    End Sub
+
+    ''' <summary>Enters a CCE No. twice, confirms it and closes the program's last message.</summary>
+    Public Sub EnterCce(ByVal cce As String)
+        TypeBeside("Input the CCE No.:", cce)
+        TypeBeside("Confirm the CCE No.:", cce)
+        Click("&OK")
+        Click("Yes")
+        Click("OK")
     End Sub
 
     Public Sub Type(ByVal text As String)
