@@ -18,17 +18,12 @@ Public Class IntensityTests
                                            screen.LabRep26010.Text, screen.LabRep28010.Text, screen.LabRep26002.Text, screen.LabRep28002.Text))
     End Function
 
-    Private Function Grid(ByVal screen As Q3000.FormInt) As String()
-        Return Eval(Function() screen.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(
-            Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)))).ToArray())
-    End Function
-
     <Fact>
     Public Sub Check_WithAGoodLampPassesAndAddsARowOfCounts()
         Dim screen As Q3000.FormInt = OpenCheck("2500 2500 2500")
         Finish(Click(Function() screen.ButtonMeasure))
         Assert.Equal("Pass Pass Pass Pass / Pass Pass Pass Pass", Grades(screen))
-        Assert.Equal({"1|2500|2500||2500|2500"}, Grid(screen))
+        Assert.Equal({"1|2500|2500||2500|2500"}, Rows(Function() screen.DataGridView1))
         Assert.True(Eval(Function() screen.ButtonMeasure.Enabled And screen.ButtonExit.Enabled))
     End Sub
 
@@ -42,7 +37,7 @@ Public Class IntensityTests
         Assert.Equal("Fail Fail Fail Fail", Grades(screen).Substring(0, 19))
         SetInstrument("lamp 1000 1000 1000")
         Finish(Click(Function() screen.ButtonMeasure))
-        Assert.Equal({"3|1000|1000||1000|1000", "2|1199|3101||1199|3101", "1|1200|3100||1200|3100"}, Grid(screen))
+        Assert.Equal({"3|1000|1000||1000|1000", "2|1199|3101||1199|3101", "1|1200|3100||1200|3100"}, Rows(Function() screen.DataGridView1))
     End Sub
 
     <Fact>
@@ -78,7 +73,7 @@ Public Class IntensityTests
         Assert.Equal("Continue to delete the data?", Answer("Yes"))
         Finish(clicked)
         Assert.Equal("Pass Pass Pass Pass / Pass Pass Pass Pass", Grades(screen))
-        Assert.Equal({"|||||"}, Grid(screen))
+        Assert.Equal({"|||||"}, Rows(Function() screen.DataGridView1))
     End Sub
 
     <Fact>

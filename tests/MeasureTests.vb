@@ -15,11 +15,6 @@ Public Class MeasureTests
         Return screen
     End Function
 
-    Private Function Grid(ByVal screen As Q3000.Formtest) As String()
-        Return Eval(Function() screen.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(
-            Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)))).ToArray())
-    End Function
-
     <Fact>
     Public Sub BlankThenMeasure_ShowsBothPathsAndAddsRowsNewestFirst()
         Dim screen As Q3000.Formtest = BlankedScreen()
@@ -34,13 +29,13 @@ Public Class MeasureTests
         Assert.Equal(2.0, CDbl(shown(3)), 1)
         Assert.Equal(1.0, CDbl(shown(4)), 1)
         Assert.Equal(2.0, CDbl(shown(5)), 1)
-        Assert.Equal({"1|" & shown(0) & "|" & shown(1) & "||" & shown(3) & "|" & shown(4)}, Grid(screen))
+        Assert.Equal({"1|" & shown(0) & "|" & shown(1) & "||" & shown(3) & "|" & shown(4)}, Rows(Function() screen.DataGridView1))
         SetInstrument("sample 1.0 0.5 0")
         Finish(Click(Function() screen.ButtonMeasure))
-        Dim rows() As String = Grid(screen)
-        Assert.Equal(2, rows.Length)
-        Assert.StartsWith("2|1.0", rows(0))
-        Assert.StartsWith("1|2.0", rows(1))
+        Dim table() As String = Rows(Function() screen.DataGridView1)
+        Assert.Equal(2, table.Length)
+        Assert.StartsWith("2|1.0", table(0))
+        Assert.StartsWith("1|2.0", table(1))
         Assert.True(Eval(Function() screen.ButtonBlank.Enabled And screen.ButtonExit.Enabled))
     End Sub
 
@@ -67,13 +62,13 @@ Public Class MeasureTests
         Dim clicked As IAsyncResult = Click(Function() screen.ButtonCleanData)
         Assert.Equal("Continue to delete the data?", Answer("No"))
         Finish(clicked)
-        Assert.Equal(2, Grid(screen).Length)
+        Assert.Equal(2, Rows(Function() screen.DataGridView1).Length)
         clicked = Click(Function() screen.ButtonCleanData)
         Answer("Yes")
         Finish(clicked)
-        Assert.Equal({"|||||"}, Grid(screen))
+        Assert.Equal({"|||||"}, Rows(Function() screen.DataGridView1))
         Finish(Click(Function() screen.ButtonMeasure))
-        Assert.StartsWith("1|", Grid(screen)(0))
+        Assert.StartsWith("1|", Rows(Function() screen.DataGridView1)(0))
     End Sub
 
     Private Function CallOn(ByVal screen As Q3000.Formtest, ByVal name As String, ByVal ParamArray args() As Object) As Object

@@ -90,6 +90,12 @@ Friend Module UI
         Return found
     End Function
 
+    ''' <summary>The rows of a table, each as its cells joined by "|".</summary>
+    Friend Function Rows(ByVal grid As Func(Of DataGridView)) As String()
+        Return Eval(Function() grid().Rows.Cast(Of DataGridViewRow).Select(
+            Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)))).ToArray())
+    End Function
+
     Friend Function OpenForm(Of T As Form)() As T
         Return Eval(Function() Application.OpenForms.OfType(Of T).LastOrDefault(Function(f) f.Visible))
     End Function
