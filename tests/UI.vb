@@ -29,7 +29,7 @@ Friend Module UI
         t.IsBackground = True
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
-        ready.WaitOne()
+        Assert.True(ready.WaitOne(30000), "the UI thread could not start")
         Return host
     End Function
 
