@@ -148,16 +148,17 @@ Public Class Form3
                     Dim aStrTest As String = ""
                     aFileNo = FreeFile()
                     aFileName = "C:\Q3000data\Data\CurrentRatio.txt"
+                    ' A binary write does not shorten the file, so an older, longer one goes first.
+                    If System.IO.File.Exists(aFileName) Then System.IO.File.Delete(aFileName)
                     FileOpen(aFileNo, aFileName, OpenMode.Binary, OpenAccess.Write, OpenShare.LockRead)
                     Dim l_strCCE As String = ""
-                    ' Writes the 10 mm value as four digits, e.g. 0.985 * 1000 = 985 gives "0985".
-                    l_strCCE = CStr(g_Ratio.at_10mm * 1000)
+                    ' Writes each value as four digits, e.g. 0.985 * 1000 = 985 gives "0985" and
+                    ' 0.05 * 1000 = 50 gives "0050", so the two loops below find the length already right.
+                    l_strCCE = Format(g_Ratio.at_10mm * 1000, "0000")
                     Do While (Len(l_strCCE) <> 4)
                         l_strCCE = "0" + l_strCCE
                     Loop
-                    l_strCCE = l_strCCE + CStr(g_Ratio.at_02mm * 1000)
-                    ' A three-digit 0.2 mm value, e.g. 512, gets one zero inserted after the first
-                    ' four characters, giving "09850512".
+                    l_strCCE = l_strCCE + Format(g_Ratio.at_02mm * 1000, "0000")
                     Do While (Len(l_strCCE) <> 8)
                         Dim l_aTest1 As String = l_strCCE.Substring(0, 4)
                         Dim l_aTest2 As String = "0"
@@ -181,7 +182,7 @@ Public Class Form3
                 End If
             Loop
 
-            If l_aCounter > 100 Then
+            If l_aCounter >= 100 Then
                 Dim l_strMessage As String = ""
                 Dim l_strResult As String = ""
                 l_strMessage = "System is not found current device information."
@@ -309,8 +310,9 @@ errTriggerd:
     Private Sub SerialPort1_DataReceived(ByVal sender As System.Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
         On Error GoTo Err
         System.Threading.Thread.Sleep(200)
-        ReceiveData = SerialPort1.ReadExisting
-        If ReceiveData <> "" Then
+        Dim received As String = SerialPort1.ReadExisting
+        If received <> "" Then
+            ReceiveData = received
             ReceiveFalg = 1
         End If
         Exit Sub
@@ -378,7 +380,7 @@ errTriggerd:
         EditCCEOption = True
         password = InputBox("Please entry your password.", "SMA5000")
 
-        If password = "admin" Then
+        If password = My.Settings.EditCCEPassword Then
             g_blnUpdateCCE = True
             formCorrectionInput.Show()
             formCorrectionInput.labelOldCCE.Visible = True

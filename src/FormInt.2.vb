@@ -32,9 +32,11 @@ Partial Public Class FormInt
         ' The 200 ms wait lets the whole reply arrive before ReadExisting, so one read holds every
         ' field.
         System.Threading.Thread.Sleep(200)
-        ReceiveData = SerialPort1.ReadExisting
-        If ReceiveData <> "" Then
-            ' The wait loops poll this flag. Only a non-empty read sets it.
+        Dim received As String = SerialPort1.ReadExisting
+        If received <> "" Then
+            ' The wait loops poll this flag. Only a non-empty read sets it, and only such a read
+            ' replaces ReceiveData.
+            ReceiveData = received
             ReceiveFalg = 1
         End If
 CLSERR:
@@ -73,7 +75,6 @@ CLSERR:
         sample_a380 = Int(Mid(ReceiveData, 5, 4))
         Exit Sub
 100:    MsgBox("Q3000  Error 6:   Data error.", 0 + 0, "Q3000")
-        End
     End Sub
     Private Sub GetaSampleData10()
         On Error GoTo 100
@@ -109,6 +110,8 @@ CLSERR:
         nR_Abs280(nR_Number) = TextBox28002.Text
         nR_260280(nR_Number) = TextBox38002.Text
         nR_Con(nR_Number) = TextBoxcon10.Text
+        nR_CalE10(nR_Number) = CalE10
+        nR_CalE02(nR_Number) = CalE02
         Inten260_02(nR_Number) = sample_a260
         Inten380_02(nR_Number) = sample_a380
         Inten280_02(nR_Number) = sample_a280

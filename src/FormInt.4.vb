@@ -7,9 +7,9 @@ Partial Public Class FormInt
 
 
     ''' <summary>
-    ''' Each click multiplies every stored value again by the current factors, so two clicks apply
-    ''' CalE10 or CalE02 twice. For example, "0.500" with CalE10 = 1.2 becomes "0.600", then
-    ''' "0.720".
+    ''' Each click brings every stored value from the factors it stands at to the current ones, so a
+    ''' second click changes nothing. For example, "0.500" recorded with CalE10 = 1 becomes "0.600"
+    ''' with CalE10 = 1.2, and stays "0.600".
     ''' </summary>
     Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRe_calculate.Click
         Dim a1, a2, a3, a4, a5, a6 As Double
@@ -28,13 +28,15 @@ Partial Public Class FormInt
         For i = 1 To nR_Number + 1
 
             ' CDbl throws on a non-numeric entry, and this sub has no error handler.
-            nR_SampleID(nR_Number + 1 - i) = Format(CDbl(nR_SampleID(nR_Number + 1 - i)) * CalE10, "0.000")
-            nR_IDNo(nR_Number + 1 - i) = Format(CDbl(nR_IDNo(nR_Number + 1 - i)) * CalE10, "0.000")
-            nR_SampleType(nR_Number + 1 - i) = Format(CDbl(nR_SampleType(nR_Number + 1 - i)) * CalE10, "0.000")
+            nR_SampleID(nR_Number + 1 - i) = Format(CDbl(nR_SampleID(nR_Number + 1 - i)) * CalE10 / nR_CalE10(nR_Number + 1 - i), "0.000")
+            nR_IDNo(nR_Number + 1 - i) = Format(CDbl(nR_IDNo(nR_Number + 1 - i)) * CalE10 / nR_CalE10(nR_Number + 1 - i), "0.000")
+            nR_SampleType(nR_Number + 1 - i) = Format(CDbl(nR_SampleType(nR_Number + 1 - i)) * CalE10 / nR_CalE10(nR_Number + 1 - i), "0.000")
+            nR_CalE10(nR_Number + 1 - i) = CalE10
 
-            nR_Abs260(nR_Number + 1 - i) = Format(CDbl(nR_Abs260(nR_Number + 1 - i)) * CalE02, "0.000")
-            nR_Abs280(nR_Number + 1 - i) = Format(CDbl(nR_Abs280(nR_Number + 1 - i)) * CalE02, "0.000")
-            nR_260280(nR_Number + 1 - i) = Format(CDbl(nR_260280(nR_Number + 1 - i)) * CalE02, "0.000")
+            nR_Abs260(nR_Number + 1 - i) = Format(CDbl(nR_Abs260(nR_Number + 1 - i)) * CalE02 / nR_CalE02(nR_Number + 1 - i), "0.000")
+            nR_Abs280(nR_Number + 1 - i) = Format(CDbl(nR_Abs280(nR_Number + 1 - i)) * CalE02 / nR_CalE02(nR_Number + 1 - i), "0.000")
+            nR_260280(nR_Number + 1 - i) = Format(CDbl(nR_260280(nR_Number + 1 - i)) * CalE02 / nR_CalE02(nR_Number + 1 - i), "0.000")
+            nR_CalE02(nR_Number + 1 - i) = CalE02
 
         Next
 
@@ -185,11 +187,13 @@ Partial Public Class FormInt
         Thread.Sleep(2000)
 
 L0:
+        If SerialPort1.IsOpen Then SerialPort1.Close()
         GoTo 999
 
 ' The error path goes to 998, which re-enables Blank, Report and Exit but not Measure.
 L1:
         MsgBox("Connection Error: check USB cable and try again", MsgBoxStyle.OkOnly + MsgBoxStyle.ApplicationModal, "Q3000")
+        If SerialPort1.IsOpen Then SerialPort1.Close()
 
         GoTo 998
 
@@ -222,7 +226,7 @@ L1:
         Dim i As Integer
         i = 0
 
-        While Not (i = TBRun.Text)
+        While i < TBRun.Text
 
             i = i + 1
             TBNo.Text = i
@@ -328,16 +332,22 @@ L1:
                 End While
                 ReceiveFalg = 0
 
-                ' When the 02 reply is empty, the 10 read is skipped entirely. CalculatetAbs and
-                ' RecordData below still run.
+                ' An empty reply shows its message and ends this pass, so nothing is calculated or
+                ' recorded from the readings of the pass before.
                 If ReceiveData <> "" Then
                     Call TransferReceiveData()
                     TextBox26010.Text = ReceiveData
 
                     Call GetaSampleData10()
 
+                Else
+                    MsgBox("Connection Error2: check USB cable and try again", MsgBoxStyle.OkOnly + MsgBoxStyle.ApplicationModal, "Q3000")
+                    GoTo L0
                 End If
 
+            Else
+                MsgBox("Connection Error1:  check USB cable and try again", MsgBoxStyle.OkOnly + MsgBoxStyle.ApplicationModal, "Q3000")
+                GoTo L0
             End If
 
             Call CalculatetAbs()
@@ -403,6 +413,7 @@ L1:
 ' continues with the next run.
 L0:
 998:
+            If SerialPort1.IsOpen Then SerialPort1.Close()
             Application.DoEvents()
             Me.Enabled = True
             ButtonMeasure.Enabled = True
@@ -415,6 +426,7 @@ L0:
 ' An error leaves the whole run loop rather than just the current pass.
 L1:
         MsgBox("Connection Error4: check USB cable and try again.", MsgBoxStyle.OkOnly + MsgBoxStyle.ApplicationModal, "Q3000")
+        If SerialPort1.IsOpen Then SerialPort1.Close()
         GoTo 997
 
 997:
@@ -555,11 +567,13 @@ L1:
         Thread.Sleep(2000)
 
 L0:
+        If SerialPort1.IsOpen Then SerialPort1.Close()
         GoTo 999
 
 ' There is no GoTo here, so errors fall through into 998. Only the 999 path enables ButtonMeasure.
 L1:
         MsgBox("Connection Error: check USB cable and try again", MsgBoxStyle.OkOnly + MsgBoxStyle.ApplicationModal, "Q3000")
+        If SerialPort1.IsOpen Then SerialPort1.Close()
 
 998:
         Application.DoEvents()

@@ -168,6 +168,9 @@ Partial Public Class FormInt
     Dim nR_Number As Integer
     Dim nR_Date(1000) As String
     Dim nR_IDNo(1000) As String
+    ' The coefficients that each record's values stand at, so Re-calculate applies a change once.
+    Dim nR_CalE10(1000) As Double
+    Dim nR_CalE02(1000) As Double
     ''' <summary>
     ''' (100) gives 101 slots, indices 0 to 100. The four Rep arrays share this bound.
     ''' </summary>

@@ -85,24 +85,24 @@ Partial Public Class Formtest
 
             If CheckBoxDualwave.Checked = False Then
 
-                ' Above 300 the b readings scaled by 10 are shown; otherwise the a readings scaled
-                ' by 50. For example, abs_a260 = 0.02 shows 1.000, and dsDNA gives 1.000 * 50 =
-                ' 50.0.
+                ' Above 300 the b readings scaled by 10 and CalE10 are shown; otherwise the a
+                ' readings scaled by 50 and CalE02. For example, abs_a260 = 0.02 with CalE02 = 1
+                ' shows 1.000, and dsDNA gives 1.000 * 50 = 50.0.
                 If sample_a260 > 300 Then
 
-                    TextBox26010.Text = Format(abs_b260 * 10, "0.000")
-                    TextBox28010.Text = Format(abs_b280 * 10, "0.000")
+                    TextBox26010.Text = Format(abs_b260 * 10 * CalE10, "0.000")
+                    TextBox28010.Text = Format(abs_b280 * 10 * CalE10, "0.000")
                     ' If the 280 value is 0, Double division gives Infinity or NaN instead of
                     ' raising an error.
                     TextBox38010.Text = Format(abs_b260 / abs_b280, "0.000")
-                    TextBoxcon10.Text = Format(abs_b260 * 10 * SampleType, "0.0")
+                    TextBoxcon10.Text = Format(abs_b260 * 10 * CalE10 * SampleType, "0.0")
 
                 Else
 
-                    TextBox26010.Text = Format(abs_a260 * 50, "0.000")
-                    TextBox28010.Text = Format(abs_a280 * 50, "0.000")
+                    TextBox26010.Text = Format(abs_a260 * 50 * CalE02, "0.000")
+                    TextBox28010.Text = Format(abs_a280 * 50 * CalE02, "0.000")
                     TextBox38010.Text = Format(abs_a260 / abs_a280, "0.000")
-                    TextBoxcon10.Text = Format(abs_a260 * 50 * SampleType, "0.0")
+                    TextBoxcon10.Text = Format(abs_a260 * 50 * CalE02 * SampleType, "0.0")
 
                 End If
             Else
@@ -111,17 +111,17 @@ Partial Public Class Formtest
                 ' For example, abs_a260 = 0.03 and abs_a380 = 0.01 give 0.02 * 50 = 1.000.
                 If sample_a260 > 300 Then
 
-                    TextBox26010.Text = Format((abs_b260 - abs_b380) * 10, "0.000")
-                    TextBox28010.Text = Format((abs_b280 - abs_b380) * 10, "0.000")
+                    TextBox26010.Text = Format((abs_b260 - abs_b380) * 10 * CalE10, "0.000")
+                    TextBox28010.Text = Format((abs_b280 - abs_b380) * 10 * CalE10, "0.000")
                     TextBox38010.Text = Format((abs_b260 - abs_b380) / (abs_b280 - abs_b380), "0.000")
-                    TextBoxcon10.Text = Format((abs_b260 - abs_b380) * 10 * SampleType, "0.0")
+                    TextBoxcon10.Text = Format((abs_b260 - abs_b380) * 10 * CalE10 * SampleType, "0.0")
 
                 Else
 
-                    TextBox26010.Text = Format((abs_a260 - abs_a380) * 50, "0.000")
-                    TextBox28010.Text = Format((abs_a280 - abs_a380) * 50, "0.000")
+                    TextBox26010.Text = Format((abs_a260 - abs_a380) * 50 * CalE02, "0.000")
+                    TextBox28010.Text = Format((abs_a280 - abs_a380) * 50 * CalE02, "0.000")
                     TextBox38010.Text = Format((abs_a260 - abs_a380) / (abs_a280 - abs_a380), "0.000")
-                    TextBoxcon10.Text = Format((abs_a260 - abs_a380) * 50 * SampleType, "0.0")
+                    TextBoxcon10.Text = Format((abs_a260 - abs_a380) * 50 * CalE02 * SampleType, "0.0")
                 End If
             End If
 
@@ -132,7 +132,7 @@ Partial Public Class Formtest
         End If
 
 
-        ' The port is closed only on the normal path; the timeout jump to L0 skips this.
+        ' The port is closed here on the normal path, and at L0 after a timeout or an error.
         If SerialPort1.IsOpen = True Then
 
             SerialPort1.Close()
@@ -141,6 +141,7 @@ Partial Public Class Formtest
 
 L0:
 998:
+        If SerialPort1.IsOpen = True Then SerialPort1.Close()
         Application.DoEvents()
 
 
@@ -156,11 +157,10 @@ L0:
         Exit Sub
 
 
-' Any runtime error above lands here, and End terminates the whole application rather than
-' returning to the form.
+' Any runtime error above lands here, and the form is then made usable again at 998.
 L1:
         MsgBox("Q3000 Error1: USB connection error, unplug and plug USB cable", 0, "Q3000")
-        End
+        GoTo 998
 
 
     End Sub
@@ -364,6 +364,7 @@ L0:
         Exit Sub
 L0:
 111:
+        If file2860 IsNot Nothing Then file2860.Close()
         MsgBox("Turn UAC off before use this function", 0, "Q3000")
 
     End Sub
@@ -374,16 +375,16 @@ L0:
 
         Dim i As Integer
 
-        Const ist As Integer = 1
+        Const ist As Integer = 0
         Dim ien As Integer
 
 
-        ien = nR_Number + 1
+        ien = nR_Number - 1
 
         For iin = ist To ien
 
-            ' Sums cover indices 1 through nR_Number + 1 in Integer variables. A total above
-            ' 2,147,483,647 raises OverflowException.
+            ' Sums cover the recorded indices 0 through nR_Number - 1 in Integer variables. A total
+            ' above 2,147,483,647 raises OverflowException.
             a26010 = a26010 + Inten260_10(iin)
             a38010 = a38010 + Inten380_10(iin)
             a28010 = a28010 + Inten280_10(iin)
@@ -394,13 +395,13 @@ L0:
 
         Next
 
-        TB26_10.Text = a26010 / iin
-        TB38_10.Text = a38010 / iin
-        TB28_10.Text = a28010 / iin
+        TB26_10.Text = a26010 / nR_Number
+        TB38_10.Text = a38010 / nR_Number
+        TB28_10.Text = a28010 / nR_Number
 
-        TB26_02.Text = a26002 / iin
-        TB38_02.Text = a38002 / iin
-        TB28_02.Text = a28002 / iin
+        TB26_02.Text = a26002 / nR_Number
+        TB38_02.Text = a38002 / nR_Number
+        TB28_02.Text = a28002 / nR_Number
 
     End Sub
 
@@ -425,20 +426,22 @@ L0:
         ' value is not numeric, and this method has no error handler.
         For i = ist To ien
 
-            ' Stored values are overwritten in place, so each click multiplies them by the
-            ' coefficient again. For example, 1.000 with CalE10 = 1.1 becomes 1.100, then 1.210 on
-            ' the next click.
-            nR_SampleID(nR_Number + 1 - i) = Format(CDbl(nR_SampleID(nR_Number + 1 - i)) * CalE10, "0.000")
+            ' Stored values are overwritten in place, brought from the coefficient that each
+            ' record stands at to the current one. For example, 1.000 recorded with CalE10 = 1
+            ' becomes 1.100 with CalE10 = 1.1, and stays 1.100 on the next click.
+            nR_SampleID(nR_Number + 1 - i) = Format(CDbl(nR_SampleID(nR_Number + 1 - i)) * CalE10 / nR_CalE10(nR_Number + 1 - i), "0.000")
 
-            nR_IDNo(nR_Number + 1 - i) = Format(CDbl(nR_IDNo(nR_Number + 1 - i)) * CalE10, "0.000")
+            nR_IDNo(nR_Number + 1 - i) = Format(CDbl(nR_IDNo(nR_Number + 1 - i)) * CalE10 / nR_CalE10(nR_Number + 1 - i), "0.000")
 
-            nR_SampleType(nR_Number + 1 - i) = Format(CDbl(nR_SampleType(nR_Number + 1 - i)) * CalE10, "0.000")
+            nR_SampleType(nR_Number + 1 - i) = Format(CDbl(nR_SampleType(nR_Number + 1 - i)) * CalE10 / nR_CalE10(nR_Number + 1 - i), "0.000")
+            nR_CalE10(nR_Number + 1 - i) = CalE10
 
-            nR_Abs260(nR_Number + 1 - i) = Format(CDbl(nR_Abs260(nR_Number + 1 - i)) * CalE02, "0.000")
+            nR_Abs260(nR_Number + 1 - i) = Format(CDbl(nR_Abs260(nR_Number + 1 - i)) * CalE02 / nR_CalE02(nR_Number + 1 - i), "0.000")
 
-            nR_Abs280(nR_Number + 1 - i) = Format(CDbl(nR_Abs280(nR_Number + 1 - i)) * CalE02, "0.000")
+            nR_Abs280(nR_Number + 1 - i) = Format(CDbl(nR_Abs280(nR_Number + 1 - i)) * CalE02 / nR_CalE02(nR_Number + 1 - i), "0.000")
 
-            nR_260280(nR_Number + 1 - i) = Format(CDbl(nR_260280(nR_Number + 1 - i)) * CalE02, "0.000")
+            nR_260280(nR_Number + 1 - i) = Format(CDbl(nR_260280(nR_Number + 1 - i)) * CalE02 / nR_CalE02(nR_Number + 1 - i), "0.000")
+            nR_CalE02(nR_Number + 1 - i) = CalE02
 
         Next
 
@@ -591,6 +594,7 @@ L0:
 
 L0:
 999:
+        If SerialPort1.IsOpen = True Then SerialPort1.Close()
         Application.DoEvents()
 
 
@@ -602,6 +606,7 @@ L0:
 ' The error path re-enables Blank, Report and Exit but not ButtonMeasure.
 L1:
         MsgBox("Connection Error: check USB cable and try again", 0, "Q3000")
+        If SerialPort1.IsOpen = True Then SerialPort1.Close()
         Application.DoEvents()
 
         ButtonBlank.Enabled = True

@@ -21,7 +21,7 @@ Partial Public Class Formtest
         Dim i As Integer
         i = 0
         ' TBRun is compared as a number, so a value of 0 runs nothing.
-        While (i <> TBRun.Text)
+        While (i < TBRun.Text)
             i = i + 1
             TBNo.Text = i
 
@@ -122,8 +122,16 @@ Partial Public Class Formtest
                     TransferReceiveData()
                     TextBox26010.Text = ReceiveData
                     GetaSampleData10()
+                Else
+                    MsgBox("Connection Error2: check USB cable and try again", vbOKOnly, "Q3000")
+                    GoTo L0
                 End If
 
+            Else
+                ' An empty reply ends this run, so the readings of the run before are not
+                ' recorded again.
+                MsgBox("Connection Error1:  check USB cable and try again", vbOKOnly, "Q3000")
+                GoTo L0
             End If
             CalculatetAbs()
 
@@ -187,6 +195,7 @@ Partial Public Class Formtest
 ' on to the next run.
 L0:
 998:
+            If SerialPort1.IsOpen Then SerialPort1.Close()
             System.Windows.Forms.Application.DoEvents()
             Me.Enabled = True
             ButtonMeasure.Enabled = True
@@ -197,6 +206,7 @@ L0:
         Exit Sub
 L1:
         MsgBox("Connection Error4: check USB cable and try again.", vbOKOnly, "Q3000")
+        If SerialPort1.IsOpen Then SerialPort1.Close()
 
 
         System.Windows.Forms.Application.DoEvents()
@@ -341,12 +351,14 @@ L1:
 ' Report and Exit instead.
 L0:
 999:
+        If SerialPort1.IsOpen Then SerialPort1.Close()
         System.Windows.Forms.Application.DoEvents()
         ButtonMeasure.Enabled = True
         Me.Enabled = True
         Exit Sub
 L1:
         MsgBox("Connection Error: check USB cable and try again", vbOKOnly, "Q3000")
+        If SerialPort1.IsOpen Then SerialPort1.Close()
         System.Windows.Forms.Application.DoEvents()
         ButtonBlank.Enabled = True
         ButtonReport.Enabled = True

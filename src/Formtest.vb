@@ -192,7 +192,7 @@ Partial Public Class Formtest
     Dim abs_b260, abs_b280, abs_b380 As Double
 
     ''' <summary>
-    ''' An upper bound of 1000 gives indexes 0 through 1000, which is 1001 slots. Keep all nine nR_
+    ''' An upper bound of 1000 gives indexes 0 through 1000, which is 1001 slots. Keep all the nR_
     ''' arrays the same size so that any index valid in one is valid in every other.
     ''' </summary>
     Dim nR_SampleID(1000) As String
@@ -207,6 +207,9 @@ Partial Public Class Formtest
     Dim nR_Number As Integer
     Dim nR_Date(1000) As String
     Dim nR_IDNo(1000) As String
+    ' The coefficients that each record's values stand at, so Re-calculate applies a change once.
+    Dim nR_CalE10(1000) As Double
+    Dim nR_CalE02(1000) As Double
 
     Dim SleepNum As Integer                    'for sleep function
     Dim DispSam As Object

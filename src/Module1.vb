@@ -118,13 +118,13 @@ L0:
     End Sub
 
     Sub PortSub(ByVal nnss As String)
-        Dim receiveFlag As Integer
         Dim i As Integer
 
 
         'COM port setting
+        ' Waits for the flag that the data handler sets; a reply ends the wait and returns.
         i = 0
-        While receiveFlag <> 1
+        While ReceiveFalg <> 1
 
             Thread.Sleep(100)
             i = i + 1
@@ -135,7 +135,8 @@ L0:
                 End If
             End If
         End While
-' End stops the whole application, not just this Sub.
+        Exit Sub
+' After five seconds without a reply, End stops the whole application, not just this Sub.
 L0:
         End
 
@@ -189,6 +190,7 @@ L0:
             dr = New DialogResult()
 
             dr = MessageBox.Show("Do not find the device!", "Q3000", MessageBoxButtons.RetryCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+            If dr = DialogResult.Retry Then GoTo 101
 
         End If
         ScanUSB = ValueFound

@@ -36,8 +36,8 @@ Public Class formCorrectionInput
                     hndFile = FreeFile()
 
                     ' Each half of the eight-digit code becomes a ratio by implicit
-                    ' string-to-number conversion: "12345678" gives 1.234 and 5.678. Both slices
-                    ' need the full eight characters.
+                    ' string-to-number conversion: "12345678" gives 1.234 and 5.678. IsValidData has
+                    ' made sure of the eight digits that both slices need.
                     g_Ratio.at_10mm = textboxRatio1.Text.Substring(0, 4) / 1000
                     g_Ratio.at_02mm = textboxRatio1.Text.Substring(4, 4) / 1000
 
@@ -52,6 +52,8 @@ Public Class formCorrectionInput
                     hndFile = FreeFile()
 
                     szCurrentRatioFname = "C:\Q3000data\Data\CurrentRatio.txt"
+                    ' A binary write does not shorten the file, so an older, longer one goes first.
+                    If System.IO.File.Exists(szCurrentRatioFname) Then System.IO.File.Delete(szCurrentRatioFname)
 
                     FileOpen(hndFile, szCurrentRatioFname, OpenMode.Binary, OpenAccess.Write, OpenShare.LockRead)
 
@@ -125,7 +127,8 @@ Public Class formCorrectionInput
             IsPresent(textboxRatio1, "1st") AndAlso _
             IsPresent(textboxRatio2, "2nd") AndAlso _
             IsInt32(textboxRatio1, "1st") AndAlso _
-            IsInt32(textboxRatio2, "2nd")
+            IsInt32(textboxRatio2, "2nd") AndAlso _
+            IsEightDigits(textboxRatio1, "1st")
     End Function
 
     Private Function IsPresent( _
@@ -133,6 +136,17 @@ Public Class formCorrectionInput
         If textBox.Text = "" Then
             MessageBox.Show(name + " is a required field.", "Entry Error")
             textBox.Select()
+            Return False
+        End If
+        Return True
+    End Function
+
+    Private Function IsEightDigits(ByVal textBox As TextBox, _
+            ByVal name As String) As Boolean
+        If Not textBox.Text Like "########" Then
+            MessageBox.Show(name + " must be 8 digits.", "Entry Error")
+            textBox.Select()
+            textBox.SelectAll()
             Return False
         End If
         Return True

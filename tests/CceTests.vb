@@ -18,6 +18,23 @@ Public Class CceTests
     End Sub
 
     <Fact>
+    Public Sub Start_WithAllHundredPlacesTakenByOthersClearsThemForTheNewCce()
+        NewFolder()
+        Dim others As New List(Of Object)
+        For i As Integer = 1 To 100
+            others.AddRange({"OTHER" & i, 1.0!, 1.0!})
+        Next
+        WriteCorrection(others.ToArray())
+        Using program As New Child()
+            program.Click("Yes")
+            program.EnterCce("10201030")
+            Assert.Equal(0, program.Ended())
+        End Using
+        Dim info() As Q3000.Module1.CalibrationInfo = ReadCorrection()
+        Assert.Equal({Serial, Nothing}, {info(0).deviceSerialNumber, info(1).deviceSerialNumber})
+    End Sub
+
+    <Fact>
     Public Sub EditCce_WithAdminReplacesTheCceOfTheSameSerialNumber()
         NewFolder()
         WriteCorrection("OTHER01", 1.1!, 1.2!, Serial, 1.0!, 1.0!)
@@ -59,6 +76,7 @@ Public Class CceTests
         Assert.Equal("Update CCE Current CCE No.: 10001000", Eval(Function() entry.Text & " " & entry.labelOldCCE.Text))
         For Each tried() As String In {New String() {"", "12345678", "1st is a required field."},
                                        New String() {"1234567a", "1234567a", "1st must be an integer value."},
+                                       New String() {"1234567", "1234567", "1st must be 8 digits."},
                                        New String() {"12345678", "12345679", "The input values do not match.  Please try again."}}
             Run(Sub()
                     entry.textboxRatio1.Text = tried(0)

@@ -1,3 +1,5 @@
+Imports System.Reflection
+
 ''' <summary>
 ''' The intensity check (FormInt) reached from the menu's Check Intensity button.
 ''' </summary>
@@ -51,6 +53,23 @@ Public Class IntensityTests
         SetInstrument("lamp 2400 2500 2500")
         Finish(Click(Function() screen.ButtonMeasure))
         Assert.Equal("Pass Pass Pass Pass / Fail Pass Fail Pass", Grades(screen))
+    End Sub
+
+    <Fact>
+    Public Sub Check_AfterADataOrSerialErrorSaysSoAndKeepsTheTable()
+        Dim screen As Q3000.FormInt = OpenCheck("2500 2500 2500")
+        Finish(Click(Function() screen.ButtonMeasure))
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(Q3000.FormInt).GetField("ReceiveData", flags).SetValue(screen, "ready")
+        Dim clicked As IAsyncResult = Start(Sub() GetType(Q3000.FormInt).GetMethod("GetaSampleData", flags).Invoke(screen, Nothing))
+        Assert.Equal("Q3000  Error 6:   Data error.", Answer("OK"))
+        Finish(clicked)
+        SetInstrument("port COM9")
+        clicked = Click(Function() screen.ButtonMeasure)
+        Assert.StartsWith("Intensity check error, save and clear the data", Answer("OK"))
+        Finish(clicked)
+        Assert.Equal({"1|2500|2500||2500|2500"}, Rows(Function() screen.DataGridView1))
+        Assert.True(Eval(Function() screen.Enabled And screen.ButtonMeasure.Enabled And screen.ButtonExit.Enabled))
     End Sub
 
     <Fact>

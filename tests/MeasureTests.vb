@@ -97,7 +97,7 @@ Public Class MeasureTests
     End Sub
 
     <Fact>
-    Public Sub Reply_ThatIsNoNumberGivesTheDataTypeError()
+    Public Sub Reply_ThatIsNoNumberGivesTheDataTypeErrorAndTheProgramGoesOn()
         NewFolder()
         Dim screen As Q3000.Formtest = Eval(Function() New Q3000.Formtest())
         SetReply(screen, "ready")
@@ -105,6 +105,22 @@ Public Class MeasureTests
         Assert.Equal("Q3000  Error 5:   Data type error.", Answer("OK"))
         Finish(called)
         Assert.Equal(0, FieldOf(screen, "blank_b260"))
+        called = Start(Sub() CallOn(screen, "GetaSampleData"))
+        Assert.Equal("Q3000  Error 6:   Data error.", Answer("OK"))
+        Finish(called)
+    End Sub
+
+    <Fact>
+    Public Sub Reply_ASecondDataEventWithNothingToReadKeepsTheReply()
+        NewFolder()
+        Dim screen As Q3000.Formtest = Eval(Function() New Q3000.Formtest())
+        Run(Sub()
+                screen.SerialPort1.PortName = "COM3"
+                screen.SerialPort1.Open()
+            End Sub)
+        SetReply(screen, "250025002500")
+        CallOn(screen, "SerialPort1_DataReceived", screen.SerialPort1, Nothing)
+        Assert.Equal("250025002500", FieldOf(screen, "ReceiveData"))
     End Sub
 
 End Class

@@ -16,6 +16,11 @@ Public Class MenuTests
         Assert.Contains(vbTab & "09851012" & vbCr, ratio)
         Assert.True(Eval(Function() Forms.Form3.Visible))
         Assert.Null(OpenForm(Of Q3000.Form5)())
+        ' A 0.2 mm value under 0.1 keeps its leading zeros.
+        Run(Sub() Forms.Form3.Close())
+        WriteCorrection(Serial, 0.985!, 0.05!)
+        Run(Sub() Forms.Form3.Show())
+        Assert.Equal(ratio.Replace("09851012", "09850050"), File.ReadAllText(RatioFile))
     End Sub
 
     <Fact>

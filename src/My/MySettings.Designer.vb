@@ -38,6 +38,18 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        ''' <summary>
+        ''' The password that Edit CCE No. asks for; a site sets its own in the program's .config file.
+        ''' </summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("admin")> _
+        Public ReadOnly Property EditCCEPassword() As String
+            Get
+                Return CType(Me("EditCCEPassword"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute(), _
