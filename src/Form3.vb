@@ -65,7 +65,7 @@ Public Class Form3
     Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any failure in Load, including a missing Verfile.txt, reports a damaged data file and
         ' ends the program.
-        On Error GoTo errTriggerd
+        On Error GoTo errTriggered
         ModeSelection = "Q3000"
         ' Only the second assignment takes effect, so the "Calib" branch below is the one that
         ' runs.
@@ -223,7 +223,7 @@ Public Class Form3
         SerNo = deviceConnected
         ReceiveData = ""
         Exit Sub
-errTriggerd:
+errTriggered:
         MsgBox("The data file is damaged, please re-install the program.", , "Q3000")
         formCorrectionInput.Close()
         End
@@ -252,7 +252,7 @@ errTriggerd:
         Dim CurrentPort As Integer = 0
         ' A port that cannot be opened makes each following port call fail too, and Resume Next
         ' skips past them, so the loop simply moves on to the next port.
-        On Error GoTo errTriggerd
+        On Error GoTo errTriggered
         Form5.Show()
         Application.DoEvents()
         ' Probes each port in turn. It sends "{ready}" twice with 500 ms waits. A non-empty reply
@@ -271,7 +271,7 @@ errTriggerd:
                 USBfound = True
                 deviceConnected = ReceiveData
                 CurrentPort = i
-                ReceiveFalg = 0
+                ReceiveFlag = 0
                 SerialPort1.Close()
                 Exit For
             End If
@@ -299,7 +299,7 @@ errTriggerd:
         End If
         Form5.Close()
         Return CurrentPort
-errTriggerd:
+errTriggered:
         Resume Next
     End Function
 
@@ -313,7 +313,7 @@ errTriggerd:
         Dim received As String = SerialPort1.ReadExisting
         If received <> "" Then
             ReceiveData = received
-            ReceiveFalg = 1
+            ReceiveFlag = 1
         End If
         Exit Sub
 Err:
@@ -321,12 +321,12 @@ Err:
     End Sub
 
     Private Sub ButUserM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButUserM.Click
-        On Error GoTo errTriggerd
+        On Error GoTo errTriggered
         ' Opens the manual through the shell file association. Any failure, such as no PDF viewer
         ' or a missing file, shows the message below.
         System.Diagnostics.Process.Start("Q3000 USER MANUAL V3.3.1.pdf")
         Exit Sub
-errTriggerd:
+errTriggered:
         MsgBox("Adobe Reader requested or missing the file.", , "Q3000")
     End Sub
 

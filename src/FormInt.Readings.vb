@@ -37,7 +37,7 @@ Partial Public Class FormInt
             ' The wait loops poll this flag. Only a non-empty read sets it, and only such a read
             ' replaces ReceiveData.
             ReceiveData = received
-            ReceiveFalg = 1
+            ReceiveFlag = 1
         End If
 CLSERR:
     End Sub
@@ -87,7 +87,7 @@ CLSERR:
         Exit Sub
 100:    MsgBox("Q3000  Error 6:   Data type error.", 0 + 0, "Q3000")
     End Sub
-    Private Sub CalculatetAbs()
+    Private Sub CalculateAbs()
         abs_a260 = GetAbs(blank_a260, sample_a260)
         abs_a280 = GetAbs(blank_a280, sample_a280)
         abs_a380 = GetAbs(blank_a380, sample_a380)
@@ -120,7 +120,7 @@ CLSERR:
         Inten280_10(nR_Number) = sample_b280
         ' The grid is refreshed before nR_Number is incremented, so it still points at the record
         ' just written.
-        UpdataGridView()
+        UpdateGridView()
         nR_Number = nR_Number + 1
         ' Once 1000 records are held, the data is exported to Excel.
         If nR_Number > 999 Then
@@ -194,7 +194,7 @@ Func_101:
                 USBfound = True
                 ScanUSB = Xnot
                 TextBox1.Text = Xnot
-                ReceiveFalg = 0
+                ReceiveFlag = 0
                 ReceiveData = ""
                 ' The port is closed again once found; ButtonBlank_Click reopens it when needed.
                 SerialPort1.Close()
@@ -222,7 +222,7 @@ CLSSERR:
         ' bad port does not stop the scan.
         Resume Next
     End Function
-    Private Sub UpdataGridView()
+    Private Sub UpdateGridView()
         If (nR_Number + 1) >= 1 Then
             DataGridView1.RowCount = (nR_Number + 1)
         End If
@@ -275,7 +275,7 @@ CLSSERR:
         SleepNum = 0
         ' Polls every 100 ms and gives up after 81 polls, which is about 8.1 seconds without a
         ' reply.
-        Do Until ReceiveFalg = 1
+        Do Until ReceiveFlag = 1
             System.Threading.Thread.Sleep(100)
             SleepNum = SleepNum + 1
             If SleepNum > 80 Then
@@ -283,7 +283,7 @@ CLSSERR:
             End If
         Loop
         ' The flag is cleared so the next command waits for its own reply and not this one.
-        ReceiveFalg = 0
+        ReceiveFlag = 0
 
         ' "{asp02}" readings go to the a fields (0.2 mm); "{asp10}" readings below go to the b
         ' fields (1 mm).
@@ -299,14 +299,14 @@ CLSSERR:
         SerialPort1.Write(SerialNumber)
 
         SleepNum = 0
-        Do Until ReceiveFalg = 1
+        Do Until ReceiveFlag = 1
             System.Threading.Thread.Sleep(100)
             SleepNum = SleepNum + 1
             If SleepNum > 80 Then
                 If MsgBox("Connection Error: check USB cable and try again", 0, "Q3000") = MsgBoxResult.Ok Then GoTo BC_end
             End If
         Loop
-        ReceiveFalg = 0
+        ReceiveFlag = 0
         If ReceiveData <> "" Then
             TransferReceiveData()
             GetaBlankData10()

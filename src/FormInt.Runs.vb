@@ -105,9 +105,9 @@ Partial Public Class FormInt
 
         SleepNum = 0
 
-        ' Nothing in this sub sets ReceiveFalg to 1, so it must be set from outside. 80 ticks of
+        ' Nothing in this sub sets ReceiveFlag to 1, so it must be set from outside. 80 ticks of
         ' 100 ms give about 8 s before the message appears.
-        While Not (ReceiveFalg = 1)
+        While Not (ReceiveFlag = 1)
             Thread.Sleep(100)
 
             SleepNum = SleepNum + 1
@@ -119,7 +119,7 @@ Partial Public Class FormInt
 
         End While
         ' Cleared here so the next wait needs a fresh reply.
-        ReceiveFalg = 0
+        ReceiveFlag = 0
 
         If ReceiveData = "" Then
             MsgBox("Connection Error: check USB cable and try again", MsgBoxStyle.OkOnly + MsgBoxStyle.ApplicationModal, "Q3000")
@@ -146,7 +146,7 @@ Partial Public Class FormInt
 
         SleepNum = 0
 
-        While Not (ReceiveFalg = 1)
+        While Not (ReceiveFlag = 1)
             Thread.Sleep(100)
 
             SleepNum = SleepNum + 1
@@ -155,7 +155,7 @@ Partial Public Class FormInt
             End If
 
         End While
-        ReceiveFalg = 0
+        ReceiveFlag = 0
 
         If ReceiveData = "" Then
             MsgBox("Connection Error: check USB cable and try again", MsgBoxStyle.OkOnly + MsgBoxStyle.ApplicationModal, "Q3000")
@@ -282,7 +282,7 @@ L1:
             SleepNum = 0
 
             ' This first read times out after about 5 s, while the later read allows about 8 s.
-            While Not (ReceiveFalg = 1)
+            While Not (ReceiveFlag = 1)
                 Thread.Sleep(100)
 
                 SleepNum = SleepNum + 1
@@ -291,7 +291,7 @@ L1:
                 End If
 
             End While
-            ReceiveFalg = 0
+            ReceiveFlag = 0
 
 
             If ReceiveData <> "" Then
@@ -321,7 +321,7 @@ L1:
 
                 SleepNum = 0
 
-                While Not (ReceiveFalg = 1)
+                While Not (ReceiveFlag = 1)
                     Thread.Sleep(100)
 
                     SleepNum = SleepNum + 1
@@ -330,7 +330,7 @@ L1:
                     End If
 
                 End While
-                ReceiveFalg = 0
+                ReceiveFlag = 0
 
                 ' An empty reply shows its message and ends this pass, so nothing is calculated or
                 ' recorded from the readings of the pass before.
@@ -350,7 +350,7 @@ L1:
                 GoTo L0
             End If
 
-            Call CalculatetAbs()
+            Call CalculateAbs()
 
             ' Unchecking resets both factors to 1. Re-calculate then multiplies by these same
             ' values.
@@ -459,7 +459,7 @@ L1:
 
         SleepNum = 0
 
-        While Not (ReceiveFalg = 1)
+        While Not (ReceiveFlag = 1)
             Thread.Sleep(100)
 
             SleepNum = SleepNum + 1
@@ -468,7 +468,7 @@ L1:
             End If
 
         End While
-        ReceiveFalg = 0
+        ReceiveFlag = 0
 
         If ReceiveData = "" Then
             MsgBox("Connection Error: check USB cable and try again", MsgBoxStyle.OkOnly + MsgBoxStyle.ApplicationModal, "Q3000")
@@ -486,7 +486,7 @@ L1:
 
         SleepNum = 0
 
-        While Not (ReceiveFalg = 1)
+        While Not (ReceiveFlag = 1)
             Thread.Sleep(100)
 
             SleepNum = SleepNum + 1
@@ -495,7 +495,7 @@ L1:
             End If
 
         End While
-        ReceiveFalg = 0
+        ReceiveFlag = 0
 
         If ReceiveData = "" Then
             MsgBox("Connection Error: check USB cable and try again", MsgBoxStyle.OkOnly + MsgBoxStyle.ApplicationModal, "Q3000")

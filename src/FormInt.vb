@@ -129,7 +129,7 @@ Partial Public Class FormInt
     ''' </summary>
     Dim nPortNum As Integer
     Dim ReceiveData As String
-    Dim ReceiveFalg As Integer
+    Dim ReceiveFlag As Integer
     Dim blank_a260 As Integer
     Dim blank_a280 As Integer
     Dim blank_a380 As Integer

@@ -60,9 +60,9 @@ Partial Public Class Formtest
 
         SleepNum = 0
 
-        ' The loop ends only when ReceiveFalg becomes 1. After 50 polls of 100 ms (about 5 s) the
+        ' The loop ends only when ReceiveFlag becomes 1. After 50 polls of 100 ms (about 5 s) the
         ' OK-only box always returns vbOK, so a timeout always jumps to L0.
-        Do Until ReceiveFalg = 1
+        Do Until ReceiveFlag = 1
             Thread.Sleep(100)
             SleepNum = SleepNum + 1
             If SleepNum > 50 Then
@@ -73,7 +73,7 @@ Partial Public Class Formtest
         Loop
 
         ' Cleared so that the next wait needs a fresh reply.
-        ReceiveFalg = 0
+        ReceiveFlag = 0
 
         If ReceiveData <> "" Then
 
@@ -81,7 +81,7 @@ Partial Public Class Formtest
 
             TextBox26010.Text = ReceiveData
             GetaSampleData()
-            Call CalculatetAbs()
+            Call CalculateAbs()
 
             If CheckBoxDualwave.Checked = False Then
 
@@ -510,7 +510,7 @@ L0:
         SleepNum = 0
 
         ' 80 polls of 100 ms allow about 8 s per reading before the message.
-        Do Until ReceiveFalg = 1
+        Do Until ReceiveFlag = 1
             Thread.Sleep(100)
             SleepNum = SleepNum + 1
             If SleepNum > 80 Then
@@ -520,7 +520,7 @@ L0:
             End If
         Loop
 
-        ReceiveFalg = 0
+        ReceiveFlag = 0
 
         If ReceiveData <> "" Then
 
@@ -551,7 +551,7 @@ L0:
 
         SleepNum = 0
 
-        Do Until ReceiveFalg = 1
+        Do Until ReceiveFlag = 1
             Thread.Sleep(100)
             SleepNum = SleepNum + 1
             If SleepNum > 80 Then
@@ -561,7 +561,7 @@ L0:
             End If
         Loop
 
-        ReceiveFalg = 0
+        ReceiveFlag = 0
 
         If ReceiveData <> "" Then
 

@@ -75,7 +75,7 @@ Partial Public Class Formtest
             SleepNum = 0
             ' Waits in 100 ms steps, and more than 50 steps (about 5 s) shows an error. OK then
             ' jumps to L0.
-            While ReceiveFalg <> 1
+            While ReceiveFlag <> 1
                 Thread.Sleep(100)
                 SleepNum = SleepNum + 1
                 If SleepNum > 50 Then
@@ -86,7 +86,7 @@ Partial Public Class Formtest
                 End If
             End While
             ' Cleared so that the next wait needs a fresh reply instead of ending at once.
-            ReceiveFalg = 0
+            ReceiveFlag = 0
             If ReceiveData <> "" Then
                 TransferReceiveData()
                 TextBox26010.Text = ReceiveData
@@ -105,7 +105,7 @@ Partial Public Class Formtest
                 c = "{asp10}"
                 SerialPort1.Write(c)
                 SleepNum = 0
-                While ReceiveFalg <> 1
+                While ReceiveFlag <> 1
                     Thread.Sleep(100)
                     SleepNum = SleepNum + 1
                     ' This second wait allows 80 steps, about 8 s.
@@ -116,7 +116,7 @@ Partial Public Class Formtest
 
                     End If
                 End While
-                ReceiveFalg = 0
+                ReceiveFlag = 0
 
                 If ReceiveData <> "" Then
                     TransferReceiveData()
@@ -133,7 +133,7 @@ Partial Public Class Formtest
                 MsgBox("Connection Error1:  check USB cable and try again", vbOKOnly, "Q3000")
                 GoTo L0
             End If
-            CalculatetAbs()
+            CalculateAbs()
 
             '    'check coef.
             If CheckBoxCali.Checked = True Then
@@ -236,7 +236,7 @@ L1:
         c = "{asp02}"
         SerialPort1.Write(c)
         SleepNum = 0
-        While ReceiveFalg <> 1
+        While ReceiveFlag <> 1
             Thread.Sleep(100)
             SleepNum = SleepNum + 1
             If SleepNum > 80 Then
@@ -247,7 +247,7 @@ L1:
                 End If
             End If
         End While
-        ReceiveFalg = 0
+        ReceiveFlag = 0
 
         ' An empty reply shows a message, but the sequence continues and the blank values keep
         ' their previous contents.
@@ -266,7 +266,7 @@ L1:
         c = "{asp10}"
         SerialPort1.Write(c)
         SleepNum = 0
-        While ReceiveFalg <> 1
+        While ReceiveFlag <> 1
             Thread.Sleep(100)
             SleepNum = SleepNum + 1
             If SleepNum > 80 Then
@@ -277,7 +277,7 @@ L1:
                 End If
             End If
         End While
-        ReceiveFalg = 0
+        ReceiveFlag = 0
 
         If ReceiveData <> "" Then
             TransferReceiveData()

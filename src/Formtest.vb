@@ -168,7 +168,7 @@ Partial Public Class Formtest
     ''' </summary>
     Dim nPortNum As Integer
     Dim ReceiveData As String   'RS232 Receive data
-    Dim ReceiveFalg As Integer  '1 : Have RS232 Receive data, 0 : Don't have data
+    Dim ReceiveFlag As Integer  '1 : Have RS232 Receive data, 0 : Don't have data
 
     '//blank value
     Dim blank_a260, blank_a280, blank_a380 As Integer

@@ -33,7 +33,7 @@ Module Module1
 
     Public ReceiveData As String
     Public Mainport As System.IO.Ports.SerialPort
-    Public ReceiveFalg As Integer
+    Public ReceiveFlag As Integer
     Public SerNo As String
     Public VerNo As String
     Public MynameIs As String
@@ -91,7 +91,7 @@ Module Module1
     ''' Any infinite input shows the USB error and sets TryAgain, otherwise TryAgain is untouched.
     ''' NaN matches none of these tests.
     ''' </summary>
-    Sub CheckInfinit(ByRef A260_02 As Double, ByRef A260_10 As Double, ByRef A280_02 As Double, ByRef A280_10 As Double)
+    Sub CheckInfinite(ByRef A260_02 As Double, ByRef A260_10 As Double, ByRef A280_02 As Double, ByRef A280_10 As Double)
 
         If A260_02 = Double.PositiveInfinity Or _
             A260_02 = Double.NegativeInfinity Then
@@ -124,7 +124,7 @@ L0:
         'COM port setting
         ' Waits for the flag that the data handler sets; a reply ends the wait and returns.
         i = 0
-        While ReceiveFalg <> 1
+        While ReceiveFlag <> 1
 
             Thread.Sleep(100)
             i = i + 1
@@ -177,7 +177,7 @@ L0:
 
                 USBfound = True
                 ValueFound = iin
-                ReceiveFalg = 0
+                ReceiveFlag = 0
                 ReceiveData = ""
                 Mainport.Close()
                 Exit For
