@@ -21,7 +21,7 @@ Partial Public Class FormInt
         If USBfound = False Then
             Close()
         End If
-        ButtonMeasure.Enabled = 1
+        ButtonMeasure.Enabled = True
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         TextBox1.Text = ScanUSB(1, 8)
@@ -171,29 +171,29 @@ Report_Err:
     Private Function ScanUSB(ByVal StartNum As Integer, ByVal EndNum As Integer) As Integer
         On Error GoTo CLSSERR
 Func_101:
-        Dim Xnot As Integer
+        Dim portNumber As Integer
         ScanUSB = 0
-        Dim sss As String
-        Dim nnn As DialogResult
+        Dim command As String
+        Dim answer As DialogResult
         ' Each of COM StartNum to EndNum is opened and sent "{ready}" twice. The port counts as
         ' found only if ReceiveData equals SerNo after the waits.
-        For Xnot = StartNum To EndNum
+        For portNumber = StartNum To EndNum
             ReceiveData = ""
-            SerialPort1.PortName = "COM" & Xnot
+            SerialPort1.PortName = "COM" & portNumber
             SerialPort1.Close()
             System.Threading.Thread.Sleep(100)
             SerialPort1.Open()
-            sss = "{ready}"
-            SerialPort1.Write(sss)
+            command = "{ready}"
+            SerialPort1.Write(command)
             System.Threading.Thread.Sleep(500)
-            SerialPort1.Write(sss)
+            SerialPort1.Write(command)
             System.Threading.Thread.Sleep(500)
             ' ReceiveData can only match if the receive handler stored the reply during the two
             ' 500 ms sleeps.
             If ReceiveData = SerNo Then
                 USBfound = True
-                ScanUSB = Xnot
-                TextBox1.Text = Xnot
+                ScanUSB = portNumber
+                TextBox1.Text = portNumber
                 ReceiveFlag = 0
                 ReceiveData = ""
                 ' The port is closed again once found; ButtonBlank_Click reopens it when needed.
@@ -203,17 +203,17 @@ Func_101:
             SerialPort1.Close()
         Next
 Func_end:
-        ButtonBlank.Enabled = 1
+        ButtonBlank.Enabled = True
         If ScanUSB = 0 Then
 
-            nnn = MessageBox.Show("Do not find the device!", "Q3000", MessageBoxButtons.RetryCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
-            If nnn = DialogResult.Retry Then
+            answer = MessageBox.Show("Do not find the device!", "Q3000", MessageBoxButtons.RetryCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+            If answer = DialogResult.Retry Then
                 ' Retry restarts the whole scan from StartNum. Cancel leaves the return value at
                 ' 0.
                 GoTo Func_101
             Else
                 TextBox1.Text = "NULL"
-                ButtonBlank.Enabled = 0
+                ButtonBlank.Enabled = False
             End If
         End If
         Exit Function
@@ -264,7 +264,7 @@ CLSSERR:
         On Error GoTo BC1000
         ' The form is disabled because the wait loops block the UI thread and no user input should
         ' be accepted during them.
-        Me.Enabled = 0
+        Me.Enabled = False
         If SerialPort1.IsOpen = False Then
             SerialPort1.Open()
         End If
@@ -326,22 +326,22 @@ BC_end:
         TextBox28002.Text = 0
         TextBox38002.Text = 0
         TextBoxCon02.Text = 0
-        ComboBoxSampleType.Enabled = 0
+        ComboBoxSampleType.Enabled = False
         If SerialPort1.IsOpen = True Then
             SerialPort1.Close()
         End If
 999:
         System.Threading.Thread.Sleep(2000)
         Application.DoEvents()
-        ButtonMeasure.Enabled = 1
-        Me.Enabled = 1
+        ButtonMeasure.Enabled = True
+        Me.Enabled = True
         Exit Sub
 BC1000: MsgBox("Connection Error: check USB cable and try again", 0, "Q3000")
         Application.DoEvents()
-        ButtonBlank.Enabled = 1
-        ButtonReport.Enabled = 1
-        ButtonExit.Enabled = 1
-        Me.Enabled = 1
+        ButtonBlank.Enabled = True
+        ButtonReport.Enabled = True
+        ButtonExit.Enabled = True
+        Me.Enabled = True
     End Sub
 
     Private Sub ButtonExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExit.Click

@@ -11,7 +11,7 @@ Partial Public Class FormInt
     ''' second click changes nothing. For example, "0.500" recorded with CalE10 = 1 becomes "0.600"
     ''' with CalE10 = 1.2, and stays "0.600".
     ''' </summary>
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRe_calculate.Click
+    Private Sub ButtonRe_calculate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRe_calculate.Click
         Dim a1, a2, a3, a4, a5, a6 As Double
         Dim i, j As Integer
 
@@ -80,7 +80,7 @@ Partial Public Class FormInt
     Private Sub Button3_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         On Error GoTo L1
 
-        Dim InStr2 As String
+        Dim command As String
 
 
         Me.Enabled = False
@@ -90,8 +90,8 @@ Partial Public Class FormInt
             SerialPort1.Open()
         End If
 
-        InStr2 = "{MU700}"
-        SerialPort1.Write(InStr2)
+        command = "{MU700}"
+        SerialPort1.Write(command)
         Thread.Sleep(800)
         SerialPort1.Close()
         Thread.Sleep(100)
@@ -100,8 +100,8 @@ Partial Public Class FormInt
             SerialPort1.Open()
         End If
 
-        InStr2 = "{asp02}"
-        SerialPort1.Write(InStr2)
+        command = "{asp02}"
+        SerialPort1.Write(command)
 
         SleepNum = 0
 
@@ -131,8 +131,8 @@ Partial Public Class FormInt
 
         End If
 
-        InStr2 = "{MD700}"
-        SerialPort1.Write(InStr2)
+        command = "{MD700}"
+        SerialPort1.Write(command)
         Thread.Sleep(800)
         SerialPort1.Close()
         Thread.Sleep(100)
@@ -141,8 +141,8 @@ Partial Public Class FormInt
             SerialPort1.Open()
         End If
         Thread.Sleep(2000)
-        InStr2 = "{asp10}"
-        SerialPort1.Write(InStr2)
+        command = "{asp10}"
+        SerialPort1.Write(command)
 
         SleepNum = 0
 
@@ -221,7 +221,7 @@ L1:
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         On Error GoTo L1
 
-        Dim InStr2 As String
+        Dim command As String
 
         Dim i As Integer
         i = 0
@@ -266,8 +266,8 @@ L1:
                 SerialPort1.Open()
             End If
 
-            InStr2 = "{MU753}"
-            SerialPort1.Write(InStr2)
+            command = "{MU753}"
+            SerialPort1.Write(command)
             Thread.Sleep(800)
             SerialPort1.Close()
             Thread.Sleep(100)
@@ -276,8 +276,8 @@ L1:
                 SerialPort1.Open()
             End If
 
-            InStr2 = "{asp02}"
-            SerialPort1.Write(InStr2)
+            command = "{asp02}"
+            SerialPort1.Write(command)
 
             SleepNum = 0
 
@@ -303,8 +303,8 @@ L1:
 
                 Call GetaSampleData()
 
-                InStr2 = "{MD753}"
-                SerialPort1.Write(InStr2)
+                command = "{MD753}"
+                SerialPort1.Write(command)
                 Thread.Sleep(800)
                 SerialPort1.Close()
                 Thread.Sleep(100)
@@ -316,8 +316,8 @@ L1:
 
                 Thread.Sleep(100)
 
-                InStr2 = "{asp10}"
-                SerialPort1.Write(InStr2)
+                command = "{asp10}"
+                SerialPort1.Write(command)
 
                 SleepNum = 0
 
@@ -445,7 +445,7 @@ L1:
     ''' </summary>
     Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         On Error GoTo L1
-        Dim InStr2 As String
+        Dim command As String
 
         Me.Enabled = False
 
@@ -453,9 +453,9 @@ L1:
             SerialPort1.Open()
         End If
 
-        InStr2 = "{asp02}"
+        command = "{asp02}"
 
-        SerialPort1.Write(InStr2)
+        SerialPort1.Write(command)
 
         SleepNum = 0
 
@@ -481,8 +481,8 @@ L1:
 
         Thread.Sleep(2000)
 
-        InStr2 = "{asp10}"
-        SerialPort1.Write(InStr2)
+        command = "{asp10}"
+        SerialPort1.Write(command)
 
         SleepNum = 0
 

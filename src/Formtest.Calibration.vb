@@ -235,18 +235,18 @@ L1:
 
     End Sub
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles ButtonSaveCal.Click
+    Private Sub ButtonSaveCal_Click(sender As Object, e As EventArgs) Handles ButtonSaveCal.Click
 
 
-        Dim reco As DialogResult = New DialogResult
-        Dim file2260 As StreamWriter
+        Dim answer As DialogResult = New DialogResult
+        Dim myreadwrite As StreamWriter
 
         ' Any failure jumps to the UAC message, including CDbl on non-numeric coefficient text.
         On Error GoTo L0
-        reco = MessageBox.Show("Continue to save calibrate data?", "Q3000", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+        answer = MessageBox.Show("Continue to save calibrate data?", "Q3000", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
 
 
-        Select Case reco
+        Select Case answer
             Case System.Windows.Forms.DialogResult.Yes
 
                 CalE02 = CDbl(TextBoxCoef02.Text)
@@ -255,14 +255,14 @@ L1:
                 ' The relative name resolves against the current working directory. OpenOrCreate
                 ' keeps the existing length, so a shorter write leaves the old tail of the file in
                 ' place.
-                file2260 = New StreamWriter(New FileStream("Datarec.txt", FileMode.OpenOrCreate, FileAccess.Write))
+                myreadwrite = New StreamWriter(New FileStream("Datarec.txt", FileMode.OpenOrCreate, FileAccess.Write))
 
                 ' Line order is CalE02 then CalE10. The load handler reads the two lines in this
                 ' same order.
-                file2260.WriteLine(CalE02)
-                file2260.WriteLine(CalE10)
+                myreadwrite.WriteLine(CalE02)
+                myreadwrite.WriteLine(CalE10)
 
-                file2260.Close()
+                myreadwrite.Close()
 
 
                 CalE02 = CalE02
@@ -325,33 +325,33 @@ L0:
     End Sub
 
     Private Sub Button2_Click_2(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim reco As DialogResult = New DialogResult
-        Dim file2860 As StreamReader
-        Dim file_rec As StreamWriter
+        Dim answer As DialogResult = New DialogResult
+        Dim myread As StreamReader
+        Dim myreadwrite As StreamWriter
 
 
         On Error GoTo L0
-        reco = MessageBox.Show("Continue to load default calibrate data?", "Q3000", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
+        answer = MessageBox.Show("Continue to load default calibrate data?", "Q3000", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
 
 
-        Select Case reco
+        Select Case answer
             Case System.Windows.Forms.DialogResult.Yes
 
                 ' A missing Datarec.txt or an unwritable backup folder ends at the UAC message.
                 ' The coefficients may already be changed at that point.
-                file2860 = New StreamReader(New FileStream("Datarec.txt", FileMode.Open, FileAccess.Read))
+                myread = New StreamReader(New FileStream("Datarec.txt", FileMode.Open, FileAccess.Read))
 
-                CalE02 = file2860.ReadLine
-                CalE10 = file2860.ReadLine
+                CalE02 = myread.ReadLine
+                CalE10 = myread.ReadLine
 
-                file2860.Close()
+                myread.Close()
 
-                file_rec = New StreamWriter(New FileStream("C:\Q3000File\Databkup.TXT", FileMode.OpenOrCreate, FileAccess.Write))
+                myreadwrite = New StreamWriter(New FileStream("C:\Q3000File\Databkup.TXT", FileMode.OpenOrCreate, FileAccess.Write))
 
-                file_rec.WriteLine(CalE02)
-                file_rec.WriteLine(CalE10)
+                myreadwrite.WriteLine(CalE02)
+                myreadwrite.WriteLine(CalE10)
 
-                file_rec.Close()
+                myreadwrite.Close()
 
                 TextBoxCoef02.Text = CalE02
                 TextBoxcoef10.Text = CalE10
@@ -364,7 +364,7 @@ L0:
         Exit Sub
 L0:
 111:
-        If file2860 IsNot Nothing Then file2860.Close()
+        If myread IsNot Nothing Then myread.Close()
         MsgBox("Turn UAC off before use this function", 0, "Q3000")
 
     End Sub
@@ -405,7 +405,7 @@ L0:
 
     End Sub
 
-    Private Sub Button3_Click_1(sender As Object, e As EventArgs) Handles ButtonRe_calculate.Click
+    Private Sub ButtonRe_calculate_Click(sender As Object, e As EventArgs) Handles ButtonRe_calculate.Click
 
         Dim i As Integer
         Const ist As Integer = 1
