@@ -213,7 +213,7 @@ Public Class Form3
         End If
 
         ' Opened relative to the current working directory, not the program folder.
-        Dim sr As New System.IO.StreamReader(New System.IO.FileStream("Verfile.txt", _
+        Dim sr As New System.IO.StreamReader(New System.IO.FileStream(VerNoFile, _
         System.IO.FileMode.Open, System.IO.FileAccess.Read))
         VerNo = sr.ReadLine()
         sr.Close()
@@ -324,7 +324,7 @@ Err:
         On Error GoTo errTriggered
         ' Opens the manual through the shell file association. Any failure, such as no PDF viewer
         ' or a missing file, shows the message below.
-        System.Diagnostics.Process.Start("Q3000 USER MANUAL V3.3.1.pdf")
+        System.Diagnostics.Process.Start(UserManualPDF)
         Exit Sub
 errTriggered:
         MsgBox("Adobe Reader requested or missing the file.", , "Q3000")

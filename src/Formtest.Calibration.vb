@@ -255,7 +255,7 @@ L1:
                 ' The relative name resolves against the current working directory. OpenOrCreate
                 ' keeps the existing length, so a shorter write leaves the old tail of the file in
                 ' place.
-                myreadwrite = New StreamWriter(New FileStream("Datarec.txt", FileMode.OpenOrCreate, FileAccess.Write))
+                myreadwrite = New StreamWriter(New FileStream(FileName, FileMode.OpenOrCreate, FileAccess.Write))
 
                 ' Line order is CalE02 then CalE10. The load handler reads the two lines in this
                 ' same order.
@@ -339,14 +339,14 @@ L0:
 
                 ' A missing Datarec.txt or an unwritable backup folder ends at the UAC message.
                 ' The coefficients may already be changed at that point.
-                myread = New StreamReader(New FileStream("Datarec.txt", FileMode.Open, FileAccess.Read))
+                myread = New StreamReader(New FileStream(FileName, FileMode.Open, FileAccess.Read))
 
                 CalE02 = myread.ReadLine
                 CalE10 = myread.ReadLine
 
                 myread.Close()
 
-                myreadwrite = New StreamWriter(New FileStream("C:\Q3000File\Databkup.TXT", FileMode.OpenOrCreate, FileAccess.Write))
+                myreadwrite = New StreamWriter(New FileStream(Databackup, FileMode.OpenOrCreate, FileAccess.Write))
 
                 myreadwrite.WriteLine(CalE02)
                 myreadwrite.WriteLine(CalE10)
