@@ -23,7 +23,7 @@ Public Class Form3
         End
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim msg As DialogResult = Nothing
+        Dim msg As DialogResult
         msg = MessageBox.Show("This function is for technical service only", "Q3000", MessageBoxButtons.YesNo, _
                               MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         Select Case msg
@@ -281,7 +281,7 @@ errTriggered:
         If CurrentPort = 0 Then
 
             Form5.Close()
-            Dim msg As DialogResult = Nothing
+            Dim msg As DialogResult
             msg = MessageBox.Show("Do not find the instrument or invalid ComPort setting", "Q3000", MessageBoxButtons.AbortRetryIgnore, _
                                   MessageBoxIcon.Question, MessageBoxDefaultButton.Button3)
             Select Case msg
@@ -332,7 +332,7 @@ errTriggered:
 
     Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         On Error GoTo 101
-        Dim msg As DialogResult = Nothing
+        Dim msg As DialogResult
         MsgBox("We recommend that you contact your local distributor if this is the first time to use this function.",, "Diagnostic")
         msg = MessageBox.Show("Continue the Diagnostic function?", "Q3000", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         Select Case msg
@@ -356,7 +356,7 @@ errTriggered:
     End Sub
 
     Private Sub Button6_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim msg As DialogResult = Nothing
+        Dim msg As DialogResult
         Dim Register As String
         msg = MessageBox.Show("Do you want to clean the position rod? ", "Q3000", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         Select Case msg
@@ -408,7 +408,7 @@ errTriggered:
 
     Private Sub ButtIntensity_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtIntensity.Click
         On Error GoTo 101
-        Dim msg As DialogResult = Nothing
+        Dim msg As DialogResult
         MsgBox("Recommend contact your local distributor if this is your first time using this function.",, "Intensity")
         msg = MessageBox.Show("Continue Check Intensity?", "Warning!", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         Select Case msg

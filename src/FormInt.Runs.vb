@@ -86,7 +86,7 @@ Partial Public Class FormInt
         Me.Enabled = False
 
         ' Nothing converts to False for a Boolean, so this opens the port only when it is closed.
-        If SerialPort1.IsOpen = Nothing Then
+        If SerialPort1.IsOpen = False Then
             SerialPort1.Open()
         End If
 
@@ -96,7 +96,7 @@ Partial Public Class FormInt
         SerialPort1.Close()
         Thread.Sleep(100)
 
-        If SerialPort1.IsOpen = Nothing Then
+        If SerialPort1.IsOpen = False Then
             SerialPort1.Open()
         End If
 
@@ -137,7 +137,7 @@ Partial Public Class FormInt
         SerialPort1.Close()
         Thread.Sleep(100)
 
-        If SerialPort1.IsOpen = Nothing Then
+        If SerialPort1.IsOpen = False Then
             SerialPort1.Open()
         End If
         Thread.Sleep(2000)
@@ -262,7 +262,7 @@ L1:
                 con = 40
             End If
 
-            If SerialPort1.IsOpen = Nothing Then
+            If SerialPort1.IsOpen = False Then
                 SerialPort1.Open()
             End If
 
@@ -272,7 +272,7 @@ L1:
             SerialPort1.Close()
             Thread.Sleep(100)
 
-            If SerialPort1.IsOpen = Nothing Then
+            If SerialPort1.IsOpen = False Then
                 SerialPort1.Open()
             End If
 
@@ -310,7 +310,7 @@ L1:
                 Thread.Sleep(100)
 
 
-                If SerialPort1.IsOpen = Nothing Then
+                If SerialPort1.IsOpen = False Then
                     SerialPort1.Open()
                 End If
 
@@ -449,7 +449,7 @@ L1:
 
         Me.Enabled = False
 
-        If SerialPort1.IsOpen = Nothing Then
+        If SerialPort1.IsOpen = False Then
             SerialPort1.Open()
         End If
 

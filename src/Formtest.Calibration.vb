@@ -238,7 +238,7 @@ L1:
     Private Sub ButtonSaveCal_Click(sender As Object, e As EventArgs) Handles ButtonSaveCal.Click
 
 
-        Dim answer As DialogResult = New DialogResult
+        Dim answer As DialogResult
         Dim myreadwrite As StreamWriter
 
         ' Any failure jumps to the UAC message, including CDbl on non-numeric coefficient text.
@@ -265,8 +265,6 @@ L1:
                 myreadwrite.Close()
 
 
-                CalE02 = CalE02
-                CalE10 = CalE10
 
                 TemCalE02 = CalE02
                 TemCalE10 = CalE10
@@ -325,7 +323,7 @@ L0:
     End Sub
 
     Private Sub Button2_Click_2(sender As Object, e As EventArgs) Handles Button2.Click
-        Dim answer As DialogResult = New DialogResult
+        Dim answer As DialogResult
         Dim myread As StreamReader
         Dim myreadwrite As StreamWriter
 

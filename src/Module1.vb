@@ -187,8 +187,6 @@ L0:
             End If
         Next
         If ValueFound = 0 Then
-            dr = New DialogResult()
-
             dr = MessageBox.Show("Do not find the device!", "Q3000", MessageBoxButtons.RetryCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
             If dr = DialogResult.Retry Then GoTo 101
 
