@@ -12,7 +12,6 @@ Partial Public Class FormInt
     ''' with CalE10 = 1.2, and stays "0.600".
     ''' </summary>
     Private Sub ButtonRe_calculate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRe_calculate.Click
-        Dim a1, a2, a3, a4, a5, a6 As Double
         Dim i, j As Integer
 
         ' True whenever nR_Number >= 0. The grid then gets one row per stored record.

@@ -371,7 +371,6 @@ L0:
         Dim a26010, a38010, a28010 As Integer
         Dim a26002, a38002, a28002 As Integer
 
-        Dim i As Integer
 
         Const ist As Integer = 0
         Dim ien As Integer
@@ -408,7 +407,6 @@ L0:
         Dim i As Integer
         Const ist As Integer = 1
         Dim ien As Integer
-        Dim tem1, tem2, tem3, tem4, tem5, tem6 As Double
         Dim h As Integer
 
 
