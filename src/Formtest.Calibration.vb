@@ -372,13 +372,13 @@ L0:
         Dim a26002, a38002, a28002 As Integer
 
 
-        Const ist As Integer = 0
-        Dim ien As Integer
+        Const firstIndex As Integer = 0
+        Dim lastIndex As Integer
 
 
-        ien = nR_Number - 1
+        lastIndex = nR_Number - 1
 
-        For iin = ist To ien
+        For iin = firstIndex To lastIndex
 
             ' Sums cover the recorded indices 0 through nR_Number - 1 in Integer variables. A total
             ' above 2,147,483,647 raises OverflowException.
@@ -405,8 +405,8 @@ L0:
     Private Sub ButtonRe_calculate_Click(sender As Object, e As EventArgs) Handles ButtonRe_calculate.Click
 
         Dim i As Integer
-        Const ist As Integer = 1
-        Dim ien As Integer
+        Const firstIndex As Integer = 1
+        Dim lastIndex As Integer
         Dim h As Integer
 
 
@@ -416,11 +416,11 @@ L0:
         End If
 
 
-        ien = nR_Number + 1
+        lastIndex = nR_Number + 1
 
         ' Index nR_Number + 1 - i runs from nR_Number down to 0. CDbl throws here if a stored
         ' value is not numeric, and this method has no error handler.
-        For i = ist To ien
+        For i = firstIndex To lastIndex
 
             ' Stored values are overwritten in place, brought from the coefficient that each
             ' record stands at to the current one. For example, 1.000 recorded with CalE10 = 1
@@ -442,7 +442,7 @@ L0:
         Next
 
 
-        For h = ist To ien
+        For h = firstIndex To lastIndex
 
             ' Row h - 1 takes array index nR_Number + 1 - h, so the highest index is shown on top.
             ' With nR_Number = 2, row 0 shows number 3 and index 2. Columns 4, 8 and 12 are not
